@@ -134,7 +134,7 @@ Public Class Form1
 
             For Each d As String In Dir
                 If boxMac.Checked = True Then
-                    If d.ToString.EndsWith("\__MACOSX") Then
+                    If d.ToString.EndsWith(Path.DirectorySeparatorChar & "__MACOSX") Then
                         ' The trailing backslash marks the entry as a folder. btnClear_Click
                         ' relies on it to choose between DeleteDirectory and DeleteFile.
                         lb.BeginInvoke(New AddDirectory(AddressOf AddFolder), New Object() {d + "\", "Mac Archive Metadata"})
@@ -379,8 +379,9 @@ Public Class Form1
         Me.Cursor = Cursors.WaitCursor
 
         delCount = 0
+        Dim nothingSelected As Boolean = lb.SelectedItems.Count = 0
 
-        For Each lit As ListViewItem In lb.Items
+        For Each lit As ListViewItem In lb.Items.Cast(Of ListViewItem).ToArray()
             Dim listName As String
             Dim listType As String
 
@@ -388,7 +389,7 @@ Public Class Form1
             listType = lit.SubItems(2).Text
 
             ' With nothing selected, every listed item is deleted.
-            If lit.Selected = True Or lb.SelectedItems.Count = 0 Then
+            If lit.Selected = True Or nothingSelected Then
 
                 delCount = delCount + 1
 

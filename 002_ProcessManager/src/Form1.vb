@@ -23,7 +23,7 @@ Public Class Form1
     End Sub
 
     Private Sub btnEndProcess_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEndProcess.Click
-        For Each itm As ListViewItem In lvProcess.Items
+        For Each itm As ListViewItem In lvProcess.Items.Cast(Of ListViewItem).ToArray()
             ' Column 1 always holds the process name plus ".exe", as built in return_processes.
             Dim prcStr As String = itm.SubItems(1).Text
             If itm.Selected = True Then
