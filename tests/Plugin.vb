@@ -64,7 +64,8 @@ Public Class Plugin
                     End If
                     pending.Dequeue()
                     If pending.Count = 0 Then timer.Dispose()
-                    button.PerformClick()
+                    ' Posted, so that this tick returns before a dialog that the click opens.
+                    dialog.BeginInvoke(New Action(AddressOf button.PerformClick))
                     Exit For
                 Next
             End Sub

@@ -243,7 +243,6 @@ Public Class Form1
         ' Choosing the prompt entry only leaves the current list as it is.
         If boxLogical.Text <> plugin_call_string("Please select a disk drive:") Then
             lbLogical.Items.Clear()
-            ThreadLogicalDisks.RunWorkerAsync()
             ' The box stays disabled until AnalysisWorkersCompleted, so no second selection can
             ' call RunWorkerAsync while this worker is still busy, which would throw.
             boxLogical.Enabled = False
@@ -251,6 +250,7 @@ Public Class Form1
             'Set the currently selected drive to the boxLogical selected item (minors any risk that the selected text will change before the thread finishes accessing the function
             logicalDiskList = boxLogical.Text.Remove(0, boxLogical.Text.IndexOf("(") + 1)
             disk_drive_selected = logicalDiskList.TrimEnd(")"c)
+            ThreadLogicalDisks.RunWorkerAsync()
         End If
     End Sub
 
@@ -270,13 +270,13 @@ Public Class Form1
         ' The prompt entry is ignored, so no worker starts until a real drive caption is chosen.
         If boxHDD.Text <> plugin_call_string("Please select a hard drive:") Then
             lbHDD.Items.Clear()
-            ThreadHardDrive.RunWorkerAsync()
             ' Disabled for the same reason as boxLogical: RunWorkerAsync throws if ThreadHardDrive
             ' is still running.
             boxHDD.Enabled = False
             display_progress_marquee(True)
             'Set the currently selected drive to the boxHDD selected item (minors any risk that the selected text will change before the thread finishes accessing the function
             hard_drive_selected = boxHDD.Text
+            ThreadHardDrive.RunWorkerAsync()
         End If
 
     End Sub
