@@ -120,8 +120,28 @@ Public Class FolderCleanerTests
         Assert.Equal("Scan Folder", plugin.Item("btnScan").Text)
         Assert.True(plugin.Item("settings").Enabled)
         Assert.True(plugin.Item("txtPath").Enabled)
-        Plugin.Pump(Function() False, 1000)
+        ' Scan again at once: it waits until the cancelled walk has stopped.
+        plugin.Item("btnScan").PerformClick()
+        Assert.True(Plugin.Pump(Function() plugin.Item("btnScan").Enabled))
         Assert.InRange(list.Items.Count, 0, 299)
+
+        Scan()
+        Assert.Equal(300, list.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub EmptyFoldersAloneAreFound()
+        MakeFile("a.tmp")
+        Directory.CreateDirectory(Path.Combine(root, "empty"))
+        For Each box As String In {"boxTemp", "boxTorrent", "boxMac", "boxThumbs", "boxDumps"}
+            plugin.Item(box).Checked = False
+        Next
+        Plugin.AnswerDialogs(Nothing, "OK")
+        plugin.Item("boxFolders").Checked = True
+
+        Scan()
+
+        Assert.Equal({"/empty\|Empty Folder"}, Rows())
     End Sub
 
     <Fact>

@@ -63,11 +63,17 @@ Public Class Form1
 
         ElseIf btnScan.Text = plugin_call_string("Cancel") Then
             ' The worker still posts CallCompletedSub when DoWork returns, so scan_completed can
-            ' run again after this call.
+            ' run again after this call. Scan stays disabled until the worker has stopped, so no
+            ' new scan starts while it is busy.
             AnalysisWorker.CancelAsync()
             Me.AnalysisWorker.Dispose()
             scan_completed()
+            btnScan.Enabled = False
         End If
+    End Sub
+
+    Private Sub AnalysisWorker_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles AnalysisWorker.RunWorkerCompleted
+        btnScan.Enabled = True
     End Sub
 
     Private Sub CallCompletedSub(ByVal single_script As Boolean)
@@ -102,9 +108,9 @@ Public Class Form1
     Private Sub AnalysisWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles AnalysisWorker.DoWork
 
 
-        ' Only the six file-type boxes are tested here, so a scan with just Empty Folders checked
-        ' walks nothing. The completion post below still runs.
-        If boxDumps.Checked = False And boxFolderConfig.Checked = False And boxMac.Checked = False And boxThumbs.Checked = False And boxTemp.Checked = False And boxTorrent.Checked = False Then
+        ' With none of the six file-type boxes nor Empty Folders checked, nothing is walked. The
+        ' completion post below still runs.
+        If boxDumps.Checked = False And boxFolderConfig.Checked = False And boxMac.Checked = False And boxThumbs.Checked = False And boxTemp.Checked = False And boxTorrent.Checked = False And boxFolders.Checked = False Then
 
         Else
             ScanFiles(folder_to_scan, "*.*")
@@ -226,7 +232,7 @@ Public Class Form1
                         End If
                     End If
 
-                    If Path.GetFileName(di) = "http://www.Torrentday.com.txt" Then
+                    If Path.GetFileName(di) = "www.Torrentday.com.txt" Then
                         If util.FileInUse(di) = False Then
                             Me.lb.BeginInvoke(New AddValue(AddressOf Me.AddItems), New Object() {di, "Torrent Tag"})
                         End If
@@ -305,9 +311,7 @@ Public Class Form1
         Dim file_size_formatted As Double
 
         file_size = util.GetContentsSize(items, True)
-        ' CInt rounds both parts to whole KB before adding. For example, a running 10.4 becomes 10
-        ' before the folder size is added.
-        cumulative_file_size = CInt(cumulative_file_size) + CInt(file_size)
+        cumulative_file_size = cumulative_file_size + CDbl(file_size)
         file_size_formatted = FormatNumber(cumulative_file_size, 2)
 
         ' Totals above 1024 KB are shown in MB. For example, 2048 KB shows as 2MB.
@@ -402,7 +406,8 @@ Public Class Form1
                             ' it since the scan.
                             My.Computer.FileSystem.DeleteDirectory(listName, FileIO.DeleteDirectoryOption.DeleteAllContents)
                         Catch ex As Exception
-
+                            ' The row stays, so the failure shows in the list.
+                            Continue For
                         End Try
 
                     End If
@@ -415,15 +420,14 @@ Public Class Form1
                             ' file permanently and does not send it to the Recycle Bin.
                             My.Computer.FileSystem.DeleteFile(listName)
                         Catch ex As Exception
-
+                            Continue For
                         End Try
 
                     End If
 
                 End If
 
-                ' The row is removed even when the delete above threw or the path no longer
-                ' existed.
+                ' The row is removed when the item was deleted or the path no longer existed.
                 lit.Remove()
 
                 If delCount > 100 Then
