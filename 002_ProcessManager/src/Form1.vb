@@ -51,31 +51,36 @@ Public Class Form1
             Dim arrProcesses() As Process
             Dim objProcess As Process
 
-            ' Any exception ends the refresh, keeping the rows added before it.
+            ' A process that exits or denies access while its row is built is left out, and the
+            ' others are still listed.
             lvProcess.Items.Clear()
 
             arrProcesses = Process.GetProcesses()
 
             For Each objProcess In arrProcesses
-                ' Processes without a main window show their executable name here.
-                If objProcess.MainWindowTitle = "" Then
-                    prc(0) = (objProcess.ProcessName + ".exe")
-                Else
-                    prc(0) = (objProcess.MainWindowTitle)
-                End If
-                prc(1) = (objProcess.ProcessName + ".exe")
-                prc(2) = (objProcess.Id)
-                ' Bytes divided by 1024 as a floating value, e.g. 1,536,000 gives "1500 KB". The
-                ' suffix makes the sorter compare this column as text.
-                sPrcMem = (objProcess.PrivateMemorySize64 / 1024).ToString + " KB"
-                prc(3) = (sPrcMem)
-                If objProcess.Responding = True Then
-                    prc(4) = (System_Ninja.UI.plugin_call_string("正在运行"))
-                Else
-                    prc(4) = (System_Ninja.UI.plugin_call_string("没有在运行"))
-                End If
-                itm = New ListViewItem(prc)
-                lvProcess.Items.Add(itm)
+                Try
+                    ' Processes without a main window show their executable name here.
+                    If objProcess.MainWindowTitle = "" Then
+                        prc(0) = (objProcess.ProcessName + ".exe")
+                    Else
+                        prc(0) = (objProcess.MainWindowTitle)
+                    End If
+                    prc(1) = (objProcess.ProcessName + ".exe")
+                    prc(2) = (objProcess.Id)
+                    ' Bytes divided by 1024 as a floating value, e.g. 1,536,000 gives "1500 KB". The
+                    ' suffix makes the sorter compare this column as text.
+                    sPrcMem = (objProcess.PrivateMemorySize64 / 1024).ToString + " KB"
+                    prc(3) = (sPrcMem)
+                    If objProcess.Responding = True Then
+                        prc(4) = (System_Ninja.UI.plugin_call_string("正在运行"))
+                    Else
+                        prc(4) = (System_Ninja.UI.plugin_call_string("没有在运行"))
+                    End If
+                    itm = New ListViewItem(prc)
+                    lvProcess.Items.Add(itm)
+                Catch ex As Exception
+
+                End Try
             Next objProcess
         Catch ex As Exception
 
