@@ -142,6 +142,21 @@ Public Class SystemAnalysisTests
     End Sub
 
     <Fact>
+    Public Sub AnotherTabFinishingKeepsTheBusyDriveBoxDisabled()
+        Dim release As New Threading.ManualResetEventSlim()
+        AddHandler CType(plugin.Item("ThreadLogicalDisks"), ComponentModel.BackgroundWorker).DoWork, Sub() release.Wait(10000)
+        ChooseTab("tabLogical")
+        CType(plugin.Item("boxLogical"), ComboBox).SelectedIndex = 1
+        ChooseTab("tabBIOS")
+        WaitForRows("lbBIOS", 9)
+        Assert.False(plugin.Item("boxLogical").Enabled)
+
+        release.Set()
+        Assert.True(Plugin.Pump(Function() plugin.Item("boxLogical").Enabled))
+        Assert.Equal(12, List("lbLogical").Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub MotherboardTabShowsItsFourRows()
         ChooseTab("tabMotherboard")
         Assert.Equal({"Product:=P8Z77", "Manufacturer:=ASUS", "Serial Number:=MB-42", "Version:=Rev 1.0"}, WaitForRows("lbMother", 4))

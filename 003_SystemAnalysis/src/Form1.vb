@@ -282,13 +282,13 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' One handler serves every worker, so any worker finishing hides the marquee and re-enables
-    ''' both drive boxes. RunWorkerCompleted is raised on the UI thread, so the controls can be
-    ''' touched directly here.
+    ''' each drive box whose worker is not busy. RunWorkerCompleted is raised on the UI thread, so
+    ''' the controls can be touched directly here.
     ''' </summary>
     Private Sub AnalysisWorkersCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles ThreadCDDrive.RunWorkerCompleted, ThreadBios.RunWorkerCompleted, ThreadMotherboard.RunWorkerCompleted, ThreadProcessor.RunWorkerCompleted, ThreadLogicalDisks.RunWorkerCompleted, ThreadHardDrive.RunWorkerCompleted
         display_progress_marquee(False)
-        boxHDD.Enabled = True
-        boxLogical.Enabled = True
+        boxHDD.Enabled = Not ThreadHardDrive.IsBusy
+        boxLogical.Enabled = Not ThreadLogicalDisks.IsBusy
     End Sub
     Private Sub ThreadHardDrive_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles ThreadHardDrive.DoWork
         'Find the hard drive whose caption matches the selected one
