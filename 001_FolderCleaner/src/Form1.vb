@@ -14,7 +14,7 @@ Public Class Form1
     Dim files_found As Integer
     Public string_files_scanned As String
 
-    Private Sub frmFolderCleaner_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         'Initialise the column headers.
         lb.Columns.Clear()
 
@@ -367,7 +367,7 @@ Public Class Form1
         End Try
     End Sub
 
-    Private Sub ButtonX1_Click(sender As System.Object, e As System.EventArgs) Handles btnBrowse.Click
+    Private Sub btnBrowse_Click(sender As System.Object, e As System.EventArgs) Handles btnBrowse.Click
         Dim fd As FolderBrowserDialog = New FolderBrowserDialog
 
         fd.ShowNewFolderButton = False
