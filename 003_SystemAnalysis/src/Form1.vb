@@ -73,7 +73,7 @@ Public Class Form1
         lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), util.GetWindowsSerial("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion\", "DigitalProductId"), plugin_call_string("Windows Serial Key"), lbWindows)
     End Sub
 
-    Private Sub SuperTabControl2_SelectedTabChanged(sender As Object, e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles tabAnalysis.SelectedTabChanged
+    Private Sub tabAnalysis_SelectedTabChanged(sender As Object, e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles tabAnalysis.SelectedTabChanged
         'Execute functions as soon as overview boxes are clicked, but only if not already cached.
         If tabProcessor.IsSelected Then
             ' An empty list means the tab has not been loaded yet, so after the first load,
@@ -164,30 +164,30 @@ Public Class Form1
     Private Sub ThreadProcessor_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles ThreadProcessor.DoWork
 
         ' Only the first processor in CpusList is shown.
-        Dim move As New Cpu(Cpu.CpusList.Item(0))
+        Dim cpuInfo As New Cpu(Cpu.CpusList.Item(0))
         Try
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.Name, plugin_call_string("Name"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.Status, plugin_call_string("Status"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.Manufacturer, plugin_call_string("Manufacturer"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.Caption, plugin_call_string("Caption"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.Architecture, plugin_call_string("Architecture"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.NumberofCores, plugin_call_string("Number of cores"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.ProcessorType, plugin_call_string("Type"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.AddressWidth, plugin_call_string("Address Width"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.Availability, plugin_call_string("Availability"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.CurrentClockSpeed, plugin_call_string("Current Clock Speed"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.MaxClockSpeed, plugin_call_string("Maximum Clock Speed"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.CurrentVoltage, plugin_call_string("Current Voltage"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.DataWidth, plugin_call_string("Data Width"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.DeviceID, plugin_call_string("Device ID"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.ExternalClockFreq, plugin_call_string("External Clock Frequency"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.L2CacheSize, plugin_call_string("L2 Cache Size"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.L2CacheSpeed, plugin_call_string("L2 Cache Speed"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.L3CacheSize, plugin_call_string("L3 Cache Size"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.L3CacheSpeed, plugin_call_string("L3 Cache Speed"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.PowerManagementSupported, plugin_call_string("Power Management Supported"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.Socket, plugin_call_string("Socket"), lbProcessor)
-            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), move.VoltageCap, plugin_call_string("Voltage Cap"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.Name, plugin_call_string("Name"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.Status, plugin_call_string("Status"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.Manufacturer, plugin_call_string("Manufacturer"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.Caption, plugin_call_string("Caption"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.Architecture, plugin_call_string("Architecture"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.NumberofCores, plugin_call_string("Number of cores"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.ProcessorType, plugin_call_string("Type"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.AddressWidth, plugin_call_string("Address Width"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.Availability, plugin_call_string("Availability"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.CurrentClockSpeed, plugin_call_string("Current Clock Speed"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.MaxClockSpeed, plugin_call_string("Maximum Clock Speed"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.CurrentVoltage, plugin_call_string("Current Voltage"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.DataWidth, plugin_call_string("Data Width"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.DeviceID, plugin_call_string("Device ID"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.ExternalClockFreq, plugin_call_string("External Clock Frequency"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.L2CacheSize, plugin_call_string("L2 Cache Size"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.L2CacheSpeed, plugin_call_string("L2 Cache Speed"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.L3CacheSize, plugin_call_string("L3 Cache Size"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.L3CacheSpeed, plugin_call_string("L3 Cache Speed"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.PowerManagementSupported, plugin_call_string("Power Management Supported"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.Socket, plugin_call_string("Socket"), lbProcessor)
+            lbProcessor.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), cpuInfo.VoltageCap, plugin_call_string("Voltage Cap"), lbProcessor)
 
         Catch ex As Exception
 
