@@ -90,21 +90,21 @@ Public Class Form1
     Public Sub sort_listview(ByVal ctrl As ListView, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
         Dim clicked_col As ColumnHeader = ctrl.Columns(e.Column)
 
-        Dim reverse As SortOrder
+        Dim sort_order As SortOrder
         ' The first header click always sorts ascending.
         If m_SortingColumn Is Nothing Then
-            reverse = SortOrder.Ascending
+            sort_order = SortOrder.Ascending
         Else
             If clicked_col.Equals(m_SortingColumn) Then
                 ' Reclicking an ascending column flips it to descending; any other click sorts
                 ' ascending.
                 If m_SortingColumn.Text.StartsWith("> ") Then
-                    reverse = SortOrder.Descending
+                    sort_order = SortOrder.Descending
                 Else
-                    reverse = SortOrder.Ascending
+                    sort_order = SortOrder.Ascending
                 End If
             Else
-                reverse = SortOrder.Ascending
+                sort_order = SortOrder.Ascending
             End If
 
             ' Strips the two-character marker from the previous header before the new one is
@@ -114,13 +114,13 @@ Public Class Form1
 
         m_SortingColumn = clicked_col
 
-        If reverse = SortOrder.Ascending Then
+        If sort_order = SortOrder.Ascending Then
             m_SortingColumn.Text = "> " & m_SortingColumn.Text
         Else
             m_SortingColumn.Text = "< " & m_SortingColumn.Text
         End If
 
-        ctrl.ListViewItemSorter = New clsListviewSorter(e.Column, reverse)
+        ctrl.ListViewItemSorter = New clsListviewSorter(e.Column, sort_order)
         ctrl.Sort()
     End Sub
 
