@@ -7,7 +7,6 @@ Public Class Form1
     Private util As New System.Ninja.Utilities.UtilFunctions
     Private total_found_files As Double
     Private str(2) As String
-    Private itm As ListViewItem
     Private cumulative_file_size As Double
 
     Dim folder_to_scan As String
@@ -81,10 +80,6 @@ Public Class Form1
     End Sub
 
     Private Sub scan_completed()
-        Dim total_files_size As Double
-
-        total_files_size = 0
-
         settings.Enabled = True
         Me.btnScan.Text = plugin_call_string("Scan Folder")
         Me.txtPath.Enabled = True
@@ -140,7 +135,7 @@ Public Class Form1
 
             For Each d As String In Dir
                 If boxMac.Checked = True Then
-                    If d.ToString.EndsWith(Path.DirectorySeparatorChar & "__MACOSX") Then
+                    If d.EndsWith(Path.DirectorySeparatorChar & "__MACOSX") Then
                         ' The trailing backslash marks the entry as a folder. btnClear_Click
                         ' relies on it to choose between DeleteDirectory and DeleteFile.
                         lb.BeginInvoke(New AddDirectory(AddressOf AddFolder), New Object() {d + "\", "Mac Archive Metadata"})
@@ -329,8 +324,7 @@ Public Class Form1
         str(0) = items
         str(1) = file_size + "KB"
         str(2) = types
-        itm = New ListViewItem(str)
-        lb.Items.Add(itm)
+        lb.Items.Add(New ListViewItem(str))
         files_found = files_found + 1
         ' One for the folder itself plus the files inside it. lbDisp is not updated here, so it
         ' changes on the next AddItems call.
@@ -354,12 +348,11 @@ Public Class Form1
             End If
 
             str(0) = items
-            str(1) = FormatNumber(show_size, 2).ToString() + "KB"
+            str(1) = FormatNumber(show_size, 2) + "KB"
             ' Only the Type column is passed through plugin_call_string. Path and size are stored
             ' as they are.
             str(2) = plugin_call_string(types)
-            itm = New ListViewItem(str)
-            lb.Items.Add(itm)
+            lb.Items.Add(New ListViewItem(str))
             files_found = files_found + 1
             lbDisp.Text = plugin_call_string("Files Found:") & " " & files_found
         Catch ex As Exception
@@ -387,10 +380,8 @@ Public Class Form1
 
         For Each lit As ListViewItem In lb.Items.Cast(Of ListViewItem).ToArray()
             Dim listName As String
-            Dim listType As String
 
             listName = lit.SubItems(0).Text
-            listType = lit.SubItems(2).Text
 
             ' With nothing selected, every listed item is deleted.
             If lit.Selected = True Or nothingSelected Then
