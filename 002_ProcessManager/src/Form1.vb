@@ -7,7 +7,6 @@ Public Class Form1
     ''' process.
     ''' </summary>
     Dim prc(4) As String
-    Dim itm As ListViewItem
 
     Private util As UtilFunctions = New UtilFunctions
 
@@ -47,7 +46,6 @@ Public Class Form1
 
     Public Sub return_processes()
         Try
-            Dim sPrcMem As String
             Dim arrProcesses() As Process
             Dim objProcess As Process
 
@@ -69,15 +67,13 @@ Public Class Form1
                     prc(2) = (objProcess.Id)
                     ' Bytes divided by 1024 as a floating value, e.g. 1,536,000 gives "1500 KB". The
                     ' suffix makes the sorter compare this column as text.
-                    sPrcMem = (objProcess.PrivateMemorySize64 / 1024).ToString + " KB"
-                    prc(3) = (sPrcMem)
+                    prc(3) = (objProcess.PrivateMemorySize64 / 1024).ToString + " KB"
                     If objProcess.Responding = True Then
                         prc(4) = (System_Ninja.UI.plugin_call_string("正在运行"))
                     Else
                         prc(4) = (System_Ninja.UI.plugin_call_string("没有在运行"))
                     End If
-                    itm = New ListViewItem(prc)
-                    lvProcess.Items.Add(itm)
+                    lvProcess.Items.Add(New ListViewItem(prc))
                 Catch ex As Exception
 
                 End Try
