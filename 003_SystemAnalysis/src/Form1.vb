@@ -59,7 +59,7 @@ Public Class Form1
         ' Load already runs on the UI thread, so BeginInvoke only queues the rows; they are added
         ' in posting order once Load returns.
         lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), version, plugin_call_string("Windows Version"), lbWindows)
-        lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), Environment.MachineName.ToString, plugin_call_string("Machine Name"), lbWindows)
+        lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), Environment.MachineName, plugin_call_string("Machine Name"), lbWindows)
         ' Environment.TickCount counts milliseconds since start-up as an Int32, so it turns
         ' negative after about 24.9 days and the minutes shown are negative from then on.
         Dim uptime As Double = Environment.TickCount
@@ -68,7 +68,7 @@ Public Class Form1
         uptime = uptime \ 1000 \ 60
         lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), uptime.ToString, plugin_call_string("System Uptime (minutes)"), lbWindows)
         lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), Environment.Version.ToString, plugin_call_string("CLR Version"), lbWindows)
-        lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), Environment.UserName.ToString, plugin_call_string("Current User Name"), lbWindows)
+        lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), Environment.UserName, plugin_call_string("Current User Name"), lbWindows)
         lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), Environment.SystemDirectory, plugin_call_string("System Directory Path"), lbWindows)
         lbWindows.BeginInvoke(New AddHardwareValue(AddressOf AddHardwareItem), util.GetWindowsSerial("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion\", "DigitalProductId"), plugin_call_string("Windows Serial Key"), lbWindows)
     End Sub
@@ -239,7 +239,6 @@ Public Class Form1
 
 
     Private Sub boxLogical_SelectedIndexChanged(sender As Object, e As EventArgs) Handles boxLogical.SelectedIndexChanged
-        Dim logicalDiskList As String
         ' Choosing the prompt entry only leaves the current list as it is.
         If boxLogical.Text <> plugin_call_string("Please select a disk drive:") Then
             lbLogical.Items.Clear()
@@ -248,8 +247,7 @@ Public Class Form1
             boxLogical.Enabled = False
             display_progress_marquee(True)
             'Set the currently selected drive to the boxLogical selected item (minors any risk that the selected text will change before the thread finishes accessing the function
-            logicalDiskList = boxLogical.Text.Remove(0, boxLogical.Text.IndexOf("(") + 1)
-            disk_drive_selected = logicalDiskList.TrimEnd(")"c)
+            disk_drive_selected = boxLogical.Text.Remove(0, boxLogical.Text.IndexOf("(") + 1).TrimEnd(")"c)
             ThreadLogicalDisks.RunWorkerAsync()
         End If
     End Sub
